@@ -21,7 +21,7 @@ Module ModPuntoVenta
     Friend CLGeneral As New CLGeneral.CLGeneral
     Friend AppConfig As Configuration = ConfigurationManager.OpenExeConfiguration(Application.ExecutablePath)
     Friend Seccion As ClientSettingsSection = AppConfig.GetSection("applicationSettings/Punto_Venta.My.MySettings")
-    Friend Key As String, JsonArray As Newtonsoft.Json.Linq.JObject, ApiKey As String
+    Friend Key As String, JsonArray As Object, ApiKey As String
     Friend Usuario As String, Password As String
     Friend DSet As New DataSet
     Friend Log As New CLLog.CLLog
@@ -43,7 +43,7 @@ Module ModPuntoVenta
                 Titulo = Titulo & "REIMPRESIÓN"
             Case "FPuntoVenta_Impresion"
                 Titulo = Titulo & "IMPRESIÓN"
-            Case "FPuntoVenta_ImpresionMSG"
+            Case "FPuntoVenta_ImprimirMSG"
                 Titulo = Titulo & "IMPRIMIENDO"
             Case "FPuntoVenta_CorteCaja"
                 Titulo = Titulo & "CORTE DE CAJA"
