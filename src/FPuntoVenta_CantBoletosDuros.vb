@@ -103,6 +103,10 @@ Public Class FPuntoVenta_CantBoletosDuros
             ' If the worker is still busy, RunWorkerAsync throws, and the exception is swallowed
             ' here.
             BWCarga.RunWorkerAsync()
+            ' Waits until the worker shows its dialog, so that DetenerCargando closes that one.
+            Do While BWCarga.IsBusy AndAlso Not Cargando.Visible
+                Application.DoEvents()
+            Loop
 
         Catch ex As Exception
 

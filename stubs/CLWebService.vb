@@ -15,7 +15,7 @@ Namespace CLWebService
         Public Property Url As String
 
         Private Shared ReadOnly Campos As String() = {"VentasId", "EventoId", "FuncionesId", "ZonasId", "SubzonaId", "FilasId", "LugaresId"}
-        Private ReadOnly Datos As JObject = JObject.Parse(File.ReadAllText(Path.Combine(Path.GetDirectoryName(GetType(Servicio).Assembly.Location), "Servicio.json")))
+        Private ReadOnly Datos As JObject = JObject.Parse(File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Servicio.json")))
         Private ReadOnly Cifrar As New CLCifrado.CLCifrado
         Private ReadOnly Intentos As New Dictionary(Of String, Integer)
 
