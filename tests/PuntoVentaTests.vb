@@ -5,7 +5,7 @@ Public Class PuntoVentaTests
     <Fact>
     Public Sub BoletosDurosPorZonaConSuTotal()
         Dim Duros As New FPuntoVenta_CantBoletosDuros(ApiKey1, Datos())
-        Dim Eventos As Integer, Total As String = "", Funciones As New List(Of String), Zonas As New List(Of String), Cargando As Boolean
+        Dim Eventos As Integer, Funciones As New List(Of String), Zonas As New List(Of String), Cargando As Boolean
         Mostrar(Duros, Sub()
                            Dim Buscador = Ctl(Of Control)(Duros, "CBEvento")
                            Dim Lista = Buscador.Controls.OfType(Of ListBox).Single()
@@ -15,17 +15,18 @@ Public Class PuntoVentaTests
                            Disparar(Lista, "OnClick", EventArgs.Empty)
                            Dim Combo = Ctl(Of ComboBox)(Duros, "CBFuncion")
                            Funciones.AddRange(Combo.Items.Cast(Of Object).Select(Function(i) Combo.GetItemText(i)))
-                           Combo.SelectedIndex = 1
-                           Disparar(Combo, "OnSelectionChangeCommitted", EventArgs.Empty)
-                           Zonas.AddRange(Ctl(Of DataGridView)(Duros, "DVNBoletos").Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value & "=" & r.Cells(1).Value)))
-                           Total = Ctl(Of Label)(Duros, "lbl_total").Text
-                           Esperar(500)
+                           For Indice = 1 To 2
+                               Combo.SelectedIndex = Indice
+                               Disparar(Combo, "OnSelectionChangeCommitted", EventArgs.Empty)
+                               Zonas.Add(String.Join(" ", Ctl(Of DataGridView)(Duros, "DVNBoletos").Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value & "=" & r.Cells(1).Value)) &
+                                         " TOTAL=" & Ctl(Of Label)(Duros, "lbl_total").Text)
+                               Esperar(300)
+                           Next
                            Cargando = Application.OpenForms.OfType(Of CLCargando.FCargando).Any(Function(f) f.Visible)
                        End Sub)
         Assert.Equal(1, Eventos)
         Assert.Equal({"SELECCIONAR FUNCION", "SAB 20/02/2027 20:00", "DOM 21/02/2027 18:00"}, Funciones)
-        Assert.Equal({"GENERAL=3", "PLATEA=1"}, Zonas)
-        Assert.Equal("4", Total)
+        Assert.Equal({"GENERAL=3 PLATEA=1 TOTAL=4", "VIP=1 TOTAL=1"}, Zonas)
         Assert.False(Cargando)
         Assert.Empty(Mensajes)
     End Sub
