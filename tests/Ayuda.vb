@@ -2,25 +2,42 @@
 ' boxes, keeping their texts.
 Imports System.IO
 Imports System.Reflection
+Imports System.Runtime.ExceptionServices
 
 Public Module Ayuda
     Public Const ApiKey1 As String = "TAQ1-7F3A9C"
     Public Const ApiKey2 As String = "TAQ2-51B0D4"
     Public ReadOnly Mensajes As New List(Of String)
     Private ReadOnly Pendientes As New Dictionary(Of Type, Action(Of Form))
+    Private Limite As Date
+    Private Fallo As Exception
 
-    ''' <summary>Shows forma in a message loop of its own; accion runs once it is shown, then the form closes.</summary>
+    ''' <summary>Shows forma in a message loop of its own; accion runs once it is shown, then the form closes.
+    ''' A window still open after 20 s is closed and noted in Mensajes, so that a test fails instead of hanging;
+    ''' an exception of accion is thrown once the loop has ended, as one escaping the loop stops the next.</summary>
     Public Sub Mostrar(forma As Form, Optional accion As Action = Nothing)
         Mensajes.Clear()
+        Limite = Date.Now.AddSeconds(20)
+        Fallo = Nothing
         Using Vigia As New Timer With {.Interval = 50}
             AddHandler Vigia.Tick, AddressOf Vigilar
             AddHandler forma.Shown, Sub()
-                                        accion?.Invoke()
+                                        Atrapar(accion)
                                         forma.Close()
                                     End Sub
             Vigia.Start()
             Application.Run(forma)
         End Using
+        Pendientes.Clear()
+        If Fallo IsNot Nothing Then ExceptionDispatchInfo.Capture(Fallo).Throw()
+    End Sub
+
+    Private Sub Atrapar(accion As Action)
+        Try
+            accion?.Invoke()
+        Catch ex As Exception
+            Fallo = ex
+        End Try
     End Sub
 
     ''' <summary>When a form of type T opens, accion runs on it once.</summary>
@@ -30,13 +47,16 @@ Public Module Ayuda
 
     Private Sub Vigilar(sender As Object, e As EventArgs)
         For Each Forma As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Visible).ToList()
-            If Forma.GetType().Name = "MessageBoxForm" Then
+            If Date.Now > Limite Then
+                Mensajes.Add("SIGUE ABIERTA: " & Forma.Text)
+                Forma.Close()
+            ElseIf Forma.GetType().Name = "MessageBoxForm" Then
                 Mensajes.Add(CStr(Forma.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Forma)))
                 Forma.Close()
             ElseIf Pendientes.ContainsKey(Forma.GetType()) Then
                 Dim Accion As Action(Of Form) = Pendientes(Forma.GetType())
                 Pendientes.Remove(Forma.GetType())
-                Forma.BeginInvoke(Accion, Forma)
+                Forma.BeginInvoke(New Action(Sub() Atrapar(Sub() Accion(Forma))))
             End If
         Next
     End Sub

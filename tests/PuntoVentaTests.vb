@@ -69,8 +69,12 @@ Public Class PuntoVentaTests
     Public Sub ImprimiendoSeCierraSolo()
         Dim Aviso As New FPuntoVenta_ImprimirMSG
         Dim Reloj = Stopwatch.StartNew()
-        Application.Run(Aviso)
-        Assert.InRange(Reloj.ElapsedMilliseconds, 1900, 10000)
+        Using Tope As New Timer With {.Interval = 5000}
+            AddHandler Tope.Tick, Sub() Aviso.Close()
+            Tope.Start()
+            Application.Run(Aviso)
+        End Using
+        Assert.InRange(Reloj.ElapsedMilliseconds, 1900, 4900)
         Assert.Equal("PRUEBA - IMPRIMIENDO", Aviso.Text)
     End Sub
 End Class

@@ -26,6 +26,7 @@ Public Class ReimpresionTests
         Assert.Equal("PRUEBA - REIMPRESIÓN", Reimpresion.Text)
         Assert.Equal(8, Filas)
         Assert.Equal("PRUEBA - IMPRIMIENDO", Aviso)
+        Assert.Empty(Mensajes)
         Assert.Equal({"CONCIERTO SINFONICO DE AÑO NUEVO | SAB 20/02/2027 20:00 | PLATEA | FILA B | LUGAR 3 | $850",
                       "CONCIERTO SINFONICO DE AÑO NUEVO | DOM 21/02/2027 18:00 | VIP | FILA A | LUGAR 1 | $1500"}, File.ReadAllLines(Archivo))
     End Sub

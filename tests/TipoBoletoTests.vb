@@ -1,4 +1,3 @@
-Imports System.Configuration
 Imports CLPuntoVenta
 
 Public Class TipoBoletoTests
