@@ -103,8 +103,9 @@ Public Class FPuntoVenta_CantBoletosDuros
             ' If the worker is still busy, RunWorkerAsync throws, and the exception is swallowed
             ' here.
             BWCarga.RunWorkerAsync()
-            ' Waits until the worker shows its dialog, so that DetenerCargando closes that one.
-            Do While BWCarga.IsBusy AndAlso Not Cargando.Visible
+            ' Waits until the worker shows its dialog and its window exists, so that DetenerCargando
+            ' closes that one (Close on a dialog with no window yet does not close it).
+            Do While BWCarga.IsBusy AndAlso Not (Cargando.Visible AndAlso Cargando.IsHandleCreated)
                 Application.DoEvents()
             Loop
 

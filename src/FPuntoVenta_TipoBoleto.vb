@@ -317,7 +317,6 @@ Public Class FPuntoVenta_TipoBoleto
                                         If DirectCast(Cncontrol, RadioButton).Checked = True Then
                                             If Ccncontrol.Name = Ccncontrol.Text Then
                                                 TDescUsar.Rows.Add(EventoId, FuncionesId, Cncontrol.Name)
-                                                DescAplicados = True
                                             Else
                                                 CLGeneral.MensajeCritico("El codigo Introducido para el Evento y Funcion " & Gcontrol.Text & " no es correcto", Me.Text)
                                                 DescAplicados = False

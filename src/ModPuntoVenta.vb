@@ -150,11 +150,16 @@ Module ModPuntoVenta
         For i As Integer = 0 To Texto.Length - 1
             ' Font size is 10 plus 14 to 17 (the upper bound of Next is excluded), so 24 to 27.
             ' Characters start 20 px apart from x = 10, so the sixth starts at x = 110.
-            g.DrawString(Texto(i).ToString(), New Font("Georgia", 10 + rand.Next(14, 18)), aHatch2, New PointF(10 + X, 10))
+            Using Fuente As New Font("Georgia", 10 + rand.Next(14, 18))
+                g.DrawString(Texto(i).ToString(), Fuente, aHatch2, New PointF(10 + X, 10))
+            End Using
             X += 20
         Next
         DrawRandomLines(g)
         g.Dispose()
+        aPen.Dispose()
+        aHatch.Dispose()
+        aHatch2.Dispose()
 
     End Sub
 
@@ -186,8 +191,11 @@ Module ModPuntoVenta
     Friend Sub DrawRandomLines(ByVal g As Graphics)
         Dim random As New SolidBrush(Color.Green)
         For i As Integer = 0 To 19
-            g.DrawLines((New Pen(random, 2)), GetRandomPoints())
+            Using Lapiz As New Pen(random, 2)
+                g.DrawLines(Lapiz, GetRandomPoints())
+            End Using
         Next
+        random.Dispose()
     End Sub
 
 End Module

@@ -53,21 +53,23 @@ Public Class TipoBoletoTests
         Dim Grupos As New List(Of String), Conteo As New List(Of Integer), Primero As String() = Nothing, Abierta As Boolean
         Mostrar(TipoBoleto, Sub()
                                 Grupos.AddRange(Ctl(Of Panel)(TipoBoleto, "PDescuento").Controls.OfType(Of GroupBox).Where(Function(g) g.Visible).Select(Function(g) g.Text))
-                                Dim Cupon = Ctl(Of RadioButton)(TipoBoleto, "13")
+                                Dim Cupon = Ctl(Of RadioButton)(TipoBoleto, "13"), Cupon2 = Ctl(Of RadioButton)(TipoBoleto, "22"), Dos = Ctl(Of RadioButton)(TipoBoleto, "21")
                                 Cupon.Checked = True
-                                Ctl(Of RadioButton)(TipoBoleto, "21").Checked = True
+                                Cupon2.Checked = True
                                 Dim Codigo = Cupon.Controls.OfType(Of TextBox).Single()
                                 Codigo.Text = "PREVENTA"
+                                Cupon2.Controls.OfType(Of TextBox).Single().Text = "TEATRO27"
                                 TipoBoleto.BAplicarDescuento.PerformClick()
                                 Primero = Descuentos(TipoBoleto)
                                 Abierta = TipoBoleto.Visible
+                                Dos.Checked = True
                                 Codigo.Text = "PREVENTA27"
                                 TipoBoleto.BAplicarDescuento.PerformClick()
                             End Sub)
         Assert.Equal({"CONCIERTO SINFONICO DE AÑO NUEVO - SAB 20/02/2027 20:00", "TEATRO: LA VIDA ES SUEÑO - VIE 05/03/2027 19:30"}, Grupos)
         Assert.Equal({"El codigo Introducido para el Evento y Funcion CONCIERTO SINFONICO DE AÑO NUEVO - SAB 20/02/2027 20:00 no es correcto"}, Mensajes)
         Assert.True(Abierta)
-        Assert.Equal({"2-201-21"}, Primero)
+        Assert.Equal({"2-201-22"}, Primero)
         Assert.Equal({"1-101-13", "2-201-21"}, Descuentos(TipoBoleto))
         Assert.Equal(1, TipoBoleto.BAplicarDescuento.Tag)
     End Sub
