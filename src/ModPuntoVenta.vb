@@ -76,7 +76,6 @@ Module ModPuntoVenta
     Friend Sub ProcesoError(ByVal Forma As Form, ByVal Mensaje As String)
         ' Errors are swallowed so reporting an error never throws.
         Try
-            Dim NombreClase = Forma.Name
             CLGeneral.MensajeCritico(Mensaje, Forma.Text)
             Log.GuardarLog(Application.StartupPath, DateTime.Now, Usuario, "ERROR", Forma.Name, "ERROR SISTEMA", Mensaje)
         Catch ex As Exception
@@ -84,10 +83,8 @@ Module ModPuntoVenta
 
     End Sub
     Function ValidarPublicado(ByVal RutaApp As String) As Integer
-        Dim ValidaPublicado As Integer = 0
         ' Case-insensitive, 1-based position of "\bin"; 0 means absent.
-        ValidaPublicado = InStr(RutaApp, "\bin", CompareMethod.Text)
-        Return ValidaPublicado
+        Return InStr(RutaApp, "\bin", CompareMethod.Text)
     End Function
 
     Friend Sub CargarDSet()
@@ -135,8 +132,8 @@ Module ModPuntoVenta
     Friend Sub CreateImage()
         Dim Texto As String, g As Graphics
         Dim aPen As Pen = New Pen(Color.Yellow)
-        Dim aHatch As SolidBrush = New SolidBrush(Color.Black)
-        Dim aHatch2 As SolidBrush = New SolidBrush(Color.White)
+        Dim aBackBrush As SolidBrush = New SolidBrush(Color.Black)
+        Dim aTextBrush As SolidBrush = New SolidBrush(Color.White)
         Dim aRectangle As Rectangle = New Rectangle(0, 0, 200, 50)
         Dim X As Integer = 0
         Captcha = ""
@@ -146,20 +143,20 @@ Module ModPuntoVenta
         bitmap_temp = New Bitmap(300, 50, PixelFormat.Format32bppArgb)
         g = Graphics.FromImage(bitmap_temp)
         g.DrawRectangle(aPen, aRectangle)
-        g.FillRectangle(aHatch, aRectangle)
+        g.FillRectangle(aBackBrush, aRectangle)
         For i As Integer = 0 To Texto.Length - 1
             ' Font size is 10 plus 14 to 17 (the upper bound of Next is excluded), so 24 to 27.
             ' Characters start 20 px apart from x = 10, so the sixth starts at x = 110.
             Using Fuente As New Font("Georgia", 10 + rand.Next(14, 18))
-                g.DrawString(Texto(i).ToString(), Fuente, aHatch2, New PointF(10 + X, 10))
+                g.DrawString(Texto(i).ToString(), Fuente, aTextBrush, New PointF(10 + X, 10))
             End Using
             X += 20
         Next
         DrawRandomLines(g)
         g.Dispose()
         aPen.Dispose()
-        aHatch.Dispose()
-        aHatch2.Dispose()
+        aBackBrush.Dispose()
+        aTextBrush.Dispose()
 
     End Sub
 
@@ -176,12 +173,12 @@ Module ModPuntoVenta
     ''' </summary>
     Friend Function GetRandomText() As String
         Dim builder As StringBuilder = New StringBuilder()
-        Dim L As String
+        Dim Caracteres As String
         If String.IsNullOrEmpty(Captcha) Then
-            L = "abcdefghijklmnopqrstuvwxyz1234567890"
+            Caracteres = "abcdefghijklmnopqrstuvwxyz1234567890"
             Dim rand As Random = New Random()
             For i As Integer = 0 To 5
-                builder.Append(L(rand.Next(L.Length)))
+                builder.Append(Caracteres(rand.Next(Caracteres.Length)))
             Next
             Captcha = builder.ToString()
         End If
@@ -189,13 +186,13 @@ Module ModPuntoVenta
     End Function
 
     Friend Sub DrawRandomLines(ByVal g As Graphics)
-        Dim random As New SolidBrush(Color.Green)
+        Dim aLineBrush As New SolidBrush(Color.Green)
         For i As Integer = 0 To 19
-            Using Lapiz As New Pen(random, 2)
+            Using Lapiz As New Pen(aLineBrush, 2)
                 g.DrawLines(Lapiz, GetRandomPoints())
             End Using
         Next
-        random.Dispose()
+        aLineBrush.Dispose()
     End Sub
 
 End Module
