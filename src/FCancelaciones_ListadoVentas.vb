@@ -10,15 +10,15 @@ Public Class FCancelaciones_ListadoVentas
             Dim Peticion As New CLJSon.Peticion
             Peticion.key = LApiKey.Text
             Log.GuardarLog(Application.StartupPath, Date.Now, Usuario, "INFO", Me.Name, "INICIO", "CARGA DE VENTAS A CANCELAR")
-            JsonArray = JsonConvert.DeserializeObject(Cifrar.Desencriptar_AES(WSAutenticacion.WebService.getUltimasTransacciones(Cifrar.Encriptar_AES(JsonConvert.SerializeObject(Peticion), Key)), Key))
-            If JsonArray("codigo") = 0 Then
-                For Each Boleto In JsonArray("respuesta")("boletos")
+            JsonRespuesta = JsonConvert.DeserializeObject(Cifrar.Desencriptar_AES(WSAutenticacion.WebService.getUltimasTransacciones(Cifrar.Encriptar_AES(JsonConvert.SerializeObject(Peticion), Key)), Key))
+            If JsonRespuesta("codigo") = 0 Then
+                For Each Boleto In JsonRespuesta("respuesta")("boletos")
                     DGVVentas.Rows.Add(Boleto("EventoNom"), Boleto("FuncionesFecHor"), Boleto("ZonasAli"), Boleto("FilasAli"), Boleto("LugaresLug"),
                                        Boleto("VentasFecHor"), Boleto("Subtotal"), False, Boleto("VentasId"), Boleto("EventoId"), Boleto("FuncionesId"),
                                        Boleto("ZonasId"), Boleto("SubzonaId"), Boleto("FilasId"), Boleto("LugaresId"))
                 Next
             Else
-                ProcesoError(Me, JsonArray("mensaje"))
+                ProcesoError(Me, JsonRespuesta("mensaje"))
             End If
             Log.GuardarLog(Application.StartupPath, Date.Now, Usuario, "INFO", Me.Name, "FIN", "TERMINA LA CARGA DE VENTAS A CANCELAR")
         Catch ex As Exception
@@ -41,11 +41,11 @@ Public Class FCancelaciones_ListadoVentas
                     .SubzonaId = Row.Cells("SubzonaId").Value.ToString, .FilasId = Row.Cells("FilasId").Value.ToString,
                     .LugaresId = Row.Cells("LugaresId").Value.ToString}).ToArray()
                 Log.GuardarLog(Application.StartupPath, Date.Now, Usuario, "INFO", Me.Name, "INICIO", "SOLICITUD DE CANCELACION DE " & Filas.Count & " BOLETOS")
-                JsonArray = JsonConvert.DeserializeObject(Cifrar.Desencriptar_AES(WSAutenticacion.WebService.cancelarBoletos(Cifrar.Encriptar_AES(JsonConvert.SerializeObject(Data), Key)), Key))
-                If JsonArray("codigo") = 0 Then
+                JsonRespuesta = JsonConvert.DeserializeObject(Cifrar.Desencriptar_AES(WSAutenticacion.WebService.cancelarBoletos(Cifrar.Encriptar_AES(JsonConvert.SerializeObject(Data), Key)), Key))
+                If JsonRespuesta("codigo") = 0 Then
                     Filas.ForEach(Sub(Row) DGVVentas.Rows.Remove(Row))
                 Else
-                    ProcesoError(Me, JsonArray("mensaje"))
+                    ProcesoError(Me, JsonRespuesta("mensaje"))
                 End If
                 Log.GuardarLog(Application.StartupPath, Date.Now, Usuario, "INFO", Me.Name, "FIN", "TERMINA EL PROCESO DE CANCELACION")
             Else

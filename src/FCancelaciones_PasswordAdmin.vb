@@ -40,8 +40,8 @@ Public Class FCancelaciones_PasswordAdmin
                         If TBCaptcha.Text = Captcha Then
                             Dim Diccionario As New CLJSon.PasswordSA
                             Diccionario.UsuariosPass = TBPassword.Text
-                            JsonArray = JsonConvert.DeserializeObject(Cifrar.Desencriptar_AES(WSAutenticacion.WebService.validarPermiso(Cifrar.Encriptar_AES(Newtonsoft.Json.JsonConvert.SerializeObject(Diccionario), Key)), Key))
-                            If JsonArray("codigo") = 0 Then
+                            JsonRespuesta = JsonConvert.DeserializeObject(Cifrar.Desencriptar_AES(WSAutenticacion.WebService.validarPermiso(Cifrar.Encriptar_AES(Newtonsoft.Json.JsonConvert.SerializeObject(Diccionario), Key)), Key))
+                            If JsonRespuesta("codigo") = 0 Then
                                 Dim Listado As New FCancelaciones_ListadoVentas
                                 Listado.LApiKey.Text = ApiKey
                                 Listado.ShowDialog()
@@ -49,14 +49,14 @@ Public Class FCancelaciones_PasswordAdmin
                                 ' closed.
                                 Me.Close()
                             Else
-                                CLGeneral.MensajeCritico(JsonArray("mensaje").ToString.ToUpper, Me.Text)
+                                CLGeneral.MensajeCritico(JsonRespuesta("mensaje").ToString.ToUpper, Me.Text)
                                 Dim Diccionario2 As New CLJSon.IntentoCancelar
                                 Diccionario2.key = ApiKey
                                 Diccionario2.ip = CLGeneral.ObtenerIp
                                 ' The failed attempt is logged before Limpiar, so the count reread
                                 ' there already includes it. That way the fifth failure brings up
                                 ' the code panel at once.
-                                JsonArray = JsonConvert.DeserializeObject(Cifrar.Desencriptar_AES(WSAutenticacion.WebService.getGuardarIntentoLog(Cifrar.Encriptar_AES(Newtonsoft.Json.JsonConvert.SerializeObject(Diccionario2), Key)), Key))
+                                JsonRespuesta = JsonConvert.DeserializeObject(Cifrar.Desencriptar_AES(WSAutenticacion.WebService.getGuardarIntentoLog(Cifrar.Encriptar_AES(Newtonsoft.Json.JsonConvert.SerializeObject(Diccionario2), Key)), Key))
                                 Limpiar()
                             End If
                         Else
@@ -76,18 +76,18 @@ Public Class FCancelaciones_PasswordAdmin
                 If TBPassword.Text <> "" Then
                     Dim Diccionario As New CLJSon.PasswordSA
                     Diccionario.UsuariosPass = TBPassword.Text
-                    JsonArray = JsonConvert.DeserializeObject(Cifrar.Desencriptar_AES(WSAutenticacion.WebService.validarPermiso(Cifrar.Encriptar_AES(Newtonsoft.Json.JsonConvert.SerializeObject(Diccionario), Key)), Key))
-                    If JsonArray("codigo") = 0 Then
+                    JsonRespuesta = JsonConvert.DeserializeObject(Cifrar.Desencriptar_AES(WSAutenticacion.WebService.validarPermiso(Cifrar.Encriptar_AES(Newtonsoft.Json.JsonConvert.SerializeObject(Diccionario), Key)), Key))
+                    If JsonRespuesta("codigo") = 0 Then
                         Dim Listado As New FCancelaciones_ListadoVentas
                         Listado.LApiKey.Text = ApiKey
                         Listado.ShowDialog()
                         Me.Close()
                     Else
-                        CLGeneral.MensajeCritico(JsonArray("mensaje").ToString.ToUpper, Me.Text)
+                        CLGeneral.MensajeCritico(JsonRespuesta("mensaje").ToString.ToUpper, Me.Text)
                         Dim Diccionario2 As New CLJSon.IntentoCancelar
                         Diccionario2.key = ApiKey
                         Diccionario2.ip = CLGeneral.ObtenerIp
-                        JsonArray = JsonConvert.DeserializeObject(Cifrar.Desencriptar_AES(WSAutenticacion.WebService.getGuardarIntentoLog(Cifrar.Encriptar_AES(Newtonsoft.Json.JsonConvert.SerializeObject(Diccionario2), Key)), Key))
+                        JsonRespuesta = JsonConvert.DeserializeObject(Cifrar.Desencriptar_AES(WSAutenticacion.WebService.getGuardarIntentoLog(Cifrar.Encriptar_AES(Newtonsoft.Json.JsonConvert.SerializeObject(Diccionario2), Key)), Key))
                         Limpiar()
                     End If
                 Else
@@ -116,9 +116,9 @@ Public Class FCancelaciones_PasswordAdmin
         Dim Diccionario As New CLJSon.TotalLogCan
         Diccionario.key = ApiKey
         Diccionario.ip = CLGeneral.ObtenerIp
-        JsonArray = JsonConvert.DeserializeObject(Cifrar.Desencriptar_AES(WSAutenticacion.WebService.getIntentosLogCan(Cifrar.Encriptar_AES(Newtonsoft.Json.JsonConvert.SerializeObject(Diccionario), Key)), Key))
-        Dim Respuesta As Object = JsonArray("respuesta")("Intentos")
-        If JsonArray("codigo") = 0 Then
+        JsonRespuesta = JsonConvert.DeserializeObject(Cifrar.Desencriptar_AES(WSAutenticacion.WebService.getIntentosLogCan(Cifrar.Encriptar_AES(Newtonsoft.Json.JsonConvert.SerializeObject(Diccionario), Key)), Key))
+        Dim Respuesta As Object = JsonRespuesta("respuesta")("Intentos")
+        If JsonRespuesta("codigo") = 0 Then
             ' Keeps the last item of "Intentos". The result is zero when the service code is not 0
             ' or the list is empty.
             For Each item As Object In Respuesta

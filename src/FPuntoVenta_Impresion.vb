@@ -104,18 +104,18 @@ Public Class FPuntoVenta_Impresion
             Log.GuardarLog(LBRutaApp.Text, Date.Now, LUsuario.Text, "INFO", Me.Name, "INICIO", "SE SOLICITA INFORMACION AL WS DE LA CADENA DE BUSQUEDA: " & Me.LReferencia.Text)
 
             strRespuesta = WSAutenticacion.WebService.ventasWebPorEmail(Cifrar.Encriptar_AES(JsonConvert.SerializeObject(WSBusquedaCorreo), Key))
-            JsonArray = CType(JsonConvert.DeserializeObject(Cifrar.Desencriptar_AES(strRespuesta, Key)), JObject)
+            JsonRespuesta = JsonConvert.DeserializeObject(Cifrar.Desencriptar_AES(strRespuesta, Key))
 
             ' On a non-zero codigo the grid stays empty and the error is only logged, with no
             ' message to the user.
-            If JsonArray("codigo") = 0 Then
-                For Each busqueda As JObject In JsonArray("respuesta")
+            If JsonRespuesta("codigo") = 0 Then
+                For Each busqueda As JObject In JsonRespuesta("respuesta")
                     ' Values must follow the designer column order (Email, Referencia, Evento,
                     ' Funcion). Printing reads the "Referencia" cell by name.
                     Me.DGVImpresion.Rows.Add(busqueda("Email"), busqueda("Referencia"), busqueda("EventoNom"), busqueda("funcionesTexto"))
                 Next
             Else
-                Log.GuardarLog(LBRutaApp.Text, Date.Now, LUsuario.Text, "ERROR", Me.Name, "WS", JsonArray("mensaje"))
+                Log.GuardarLog(LBRutaApp.Text, Date.Now, LUsuario.Text, "ERROR", Me.Name, "WS", JsonRespuesta("mensaje"))
             End If
 
             Log.GuardarLog(LBRutaApp.Text, Date.Now, LUsuario.Text, "INFO", Me.Name, "FIN", "TERMINA EL PROCESO DE SOLICITUD DE INFORMACION AL WS DEL LA CADENA DE BUSQUEDA")

@@ -10,12 +10,12 @@ Public Class FPuntoVenta_Reimpresion
             Dim Boleto As New CLJSon.Peticion
             Boleto.key = LApiKey.Text
             Log.GuardarLog(LBRutaApp.Text, Date.Now, LUsuario.Text, "INFO", Me.Name, "INICIO", "CARGA DE ULTIMAS TRANSACCIONES DEL USUARIO: " & LUsuario.Text)
-            JsonArray = JsonConvert.DeserializeObject(Cifrar.Desencriptar_AES(WSAutenticacion.WebService.getUltimasTransacciones(Cifrar.Encriptar_AES(JsonConvert.SerializeObject(Boleto), Key)), Key))
+            JsonRespuesta = JsonConvert.DeserializeObject(Cifrar.Desencriptar_AES(WSAutenticacion.WebService.getUltimasTransacciones(Cifrar.Encriptar_AES(JsonConvert.SerializeObject(Boleto), Key)), Key))
             ' A codigo of 0 means success. Any other value is reported through mensaje.
-            If JsonArray("codigo") = 0 Then
-                setBoletos(JsonArray("respuesta")("boletos"))
+            If JsonRespuesta("codigo") = 0 Then
+                setBoletos(JsonRespuesta("respuesta")("boletos"))
             Else
-                ProcesoError(Me, JsonArray("mensaje"))
+                ProcesoError(Me, JsonRespuesta("mensaje"))
             End If
             ' The FIN entry is written only when no exception occurred.
             Log.GuardarLog(LBRutaApp.Text, Date.Now, LUsuario.Text, "INFO", Me.Name, "FIN", "TERMINA PROCESO DE CARGA DE ULTIMAS TRANASACCIONES")
@@ -38,15 +38,15 @@ Public Class FPuntoVenta_Reimpresion
                 Data.Boletos = getBoletosReimpresion()
                 Log.GuardarLog(LBRutaApp.Text, Date.Now, LUsuario.Text, "INFO", Me.Name, "INICIO", "SOLICITUD DE BOLETOS A REIMPRIMIR: ")
                 SJson = Cifrar.Encriptar_AES(JsonConvert.SerializeObject(Data), Key)
-                JsonArray = JsonConvert.DeserializeObject(Cifrar.Desencriptar_AES(WSAutenticacion.WebService.reimprimir(Cifrar.Encriptar_AES(JsonConvert.SerializeObject(Data), Key)), Key))
-                If JsonArray("codigo") = 0 Then
+                JsonRespuesta = JsonConvert.DeserializeObject(Cifrar.Desencriptar_AES(WSAutenticacion.WebService.reimprimir(Cifrar.Encriptar_AES(JsonConvert.SerializeObject(Data), Key)), Key))
+                If JsonRespuesta("codigo") = 0 Then
                     Dim VentanaImprimir As New FPuntoVenta_ImprimirMSG
                     Dim Imprimir As New CLImprimir.CLImprimir()
                     ' ShowDialog blocks, so printing starts only after the message window closes.
                     VentanaImprimir.ShowDialog()
-                    Imprimir.ImprimeBoletos(JsonArray("respuesta")("venta"))
+                    Imprimir.ImprimeBoletos(JsonRespuesta("respuesta")("venta"))
                 Else
-                    ProcesoError(Me, JsonArray("mensaje"))
+                    ProcesoError(Me, JsonRespuesta("mensaje"))
                 End If
                 Log.GuardarLog(LBRutaApp.Text, Date.Now, LUsuario.Text, "INFO", Me.Name, "FIN", "TERMINA EL PROCESO DE REIMPRESION")
                 ' The form also closes after a service error, but not when an exception is thrown.

@@ -21,7 +21,7 @@ Module ModPuntoVenta
     Friend CLGeneral As New CLGeneral.CLGeneral
     Friend AppConfig As Configuration = ConfigurationManager.OpenExeConfiguration(Application.ExecutablePath)
     Friend Seccion As ClientSettingsSection = AppConfig.GetSection("applicationSettings/Punto_Venta.My.MySettings")
-    Friend Key As String, JsonArray As Object, ApiKey As String
+    Friend Key As String, JsonRespuesta As Object, ApiKey As String
     Friend Usuario As String, Password As String
     Friend DSet As New DataSet
     Friend Log As New CLLog.CLLog
