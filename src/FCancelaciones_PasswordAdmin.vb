@@ -38,9 +38,9 @@ Public Class FCancelaciones_PasswordAdmin
                         ' TBCaptcha lowercases what is typed, so this case-sensitive check can
                         ' only pass if Captcha is lowercase.
                         If TBCaptcha.Text = Captcha Then
-                            Dim Diccionario As New CLJSon.PasswordSA
-                            Diccionario.UsuariosPass = TBPassword.Text
-                            JsonRespuesta = JsonConvert.DeserializeObject(Cifrar.Desencriptar_AES(WSAutenticacion.WebService.validarPermiso(Cifrar.Encriptar_AES(Newtonsoft.Json.JsonConvert.SerializeObject(Diccionario), Key)), Key))
+                            Dim Peticion As New CLJSon.PasswordSA
+                            Peticion.UsuariosPass = TBPassword.Text
+                            JsonRespuesta = JsonConvert.DeserializeObject(Cifrar.Desencriptar_AES(WSAutenticacion.WebService.validarPermiso(Cifrar.Encriptar_AES(Newtonsoft.Json.JsonConvert.SerializeObject(Peticion), Key)), Key))
                             If JsonRespuesta("codigo") = 0 Then
                                 Dim Listado As New FCancelaciones_ListadoVentas
                                 Listado.LApiKey.Text = ApiKey
@@ -50,13 +50,13 @@ Public Class FCancelaciones_PasswordAdmin
                                 Me.Close()
                             Else
                                 CLGeneral.MensajeCritico(JsonRespuesta("mensaje").ToString.ToUpper, Me.Text)
-                                Dim Diccionario2 As New CLJSon.IntentoCancelar
-                                Diccionario2.key = ApiKey
-                                Diccionario2.ip = CLGeneral.ObtenerIp
+                                Dim PeticionIntento As New CLJSon.IntentoCancelar
+                                PeticionIntento.key = ApiKey
+                                PeticionIntento.ip = CLGeneral.ObtenerIp
                                 ' The failed attempt is logged before Limpiar, so the count reread
                                 ' there already includes it. That way the fifth failure brings up
                                 ' the code panel at once.
-                                JsonRespuesta = JsonConvert.DeserializeObject(Cifrar.Desencriptar_AES(WSAutenticacion.WebService.getGuardarIntentoLog(Cifrar.Encriptar_AES(Newtonsoft.Json.JsonConvert.SerializeObject(Diccionario2), Key)), Key))
+                                JsonRespuesta = JsonConvert.DeserializeObject(Cifrar.Desencriptar_AES(WSAutenticacion.WebService.getGuardarIntentoLog(Cifrar.Encriptar_AES(Newtonsoft.Json.JsonConvert.SerializeObject(PeticionIntento), Key)), Key))
                                 Limpiar()
                             End If
                         Else
@@ -74,9 +74,9 @@ Public Class FCancelaciones_PasswordAdmin
             Else
 
                 If TBPassword.Text <> "" Then
-                    Dim Diccionario As New CLJSon.PasswordSA
-                    Diccionario.UsuariosPass = TBPassword.Text
-                    JsonRespuesta = JsonConvert.DeserializeObject(Cifrar.Desencriptar_AES(WSAutenticacion.WebService.validarPermiso(Cifrar.Encriptar_AES(Newtonsoft.Json.JsonConvert.SerializeObject(Diccionario), Key)), Key))
+                    Dim Peticion As New CLJSon.PasswordSA
+                    Peticion.UsuariosPass = TBPassword.Text
+                    JsonRespuesta = JsonConvert.DeserializeObject(Cifrar.Desencriptar_AES(WSAutenticacion.WebService.validarPermiso(Cifrar.Encriptar_AES(Newtonsoft.Json.JsonConvert.SerializeObject(Peticion), Key)), Key))
                     If JsonRespuesta("codigo") = 0 Then
                         Dim Listado As New FCancelaciones_ListadoVentas
                         Listado.LApiKey.Text = ApiKey
@@ -84,10 +84,10 @@ Public Class FCancelaciones_PasswordAdmin
                         Me.Close()
                     Else
                         CLGeneral.MensajeCritico(JsonRespuesta("mensaje").ToString.ToUpper, Me.Text)
-                        Dim Diccionario2 As New CLJSon.IntentoCancelar
-                        Diccionario2.key = ApiKey
-                        Diccionario2.ip = CLGeneral.ObtenerIp
-                        JsonRespuesta = JsonConvert.DeserializeObject(Cifrar.Desencriptar_AES(WSAutenticacion.WebService.getGuardarIntentoLog(Cifrar.Encriptar_AES(Newtonsoft.Json.JsonConvert.SerializeObject(Diccionario2), Key)), Key))
+                        Dim PeticionIntento As New CLJSon.IntentoCancelar
+                        PeticionIntento.key = ApiKey
+                        PeticionIntento.ip = CLGeneral.ObtenerIp
+                        JsonRespuesta = JsonConvert.DeserializeObject(Cifrar.Desencriptar_AES(WSAutenticacion.WebService.getGuardarIntentoLog(Cifrar.Encriptar_AES(Newtonsoft.Json.JsonConvert.SerializeObject(PeticionIntento), Key)), Key))
                         Limpiar()
                     End If
                 Else
@@ -113,10 +113,10 @@ Public Class FCancelaciones_PasswordAdmin
 #Region "Funciones y subprogramas"
     Public Function TotalLog() As Integer
         Dim Total As Integer
-        Dim Diccionario As New CLJSon.TotalLogCan
-        Diccionario.key = ApiKey
-        Diccionario.ip = CLGeneral.ObtenerIp
-        JsonRespuesta = JsonConvert.DeserializeObject(Cifrar.Desencriptar_AES(WSAutenticacion.WebService.getIntentosLogCan(Cifrar.Encriptar_AES(Newtonsoft.Json.JsonConvert.SerializeObject(Diccionario), Key)), Key))
+        Dim Peticion As New CLJSon.TotalLogCan
+        Peticion.key = ApiKey
+        Peticion.ip = CLGeneral.ObtenerIp
+        JsonRespuesta = JsonConvert.DeserializeObject(Cifrar.Desencriptar_AES(WSAutenticacion.WebService.getIntentosLogCan(Cifrar.Encriptar_AES(Newtonsoft.Json.JsonConvert.SerializeObject(Peticion), Key)), Key))
         Dim Respuesta As Object = JsonRespuesta("respuesta")("Intentos")
         If JsonRespuesta("codigo") = 0 Then
             ' Keeps the last item of "Intentos". The result is zero when the service code is not 0

@@ -138,9 +138,9 @@ Public Class FPuntoVenta_CantBoletosDuros
     Private Sub CBEvento_ListBoxSelectedChanged(sender As Object, e As System.EventArgs) Handles CBEvento.ListBoxSelectedChanged
         ' The filter keeps the performances of the selected event plus the rows with EventoId 0.
         ' Sorting by EventoId puts those rows ahead of any positive id.
-        Dim PerformerView As New DataView(cnBolDataSet.Tables("DTFuncion"), "EventoId=" & CBEvento.SelectedValue & " OR EventoId=0", "EventoId", Global.System.Data.DataViewRowState.CurrentRows)
+        Dim FuncionView As New DataView(cnBolDataSet.Tables("DTFuncion"), "EventoId=" & CBEvento.SelectedValue & " OR EventoId=0", "EventoId", Global.System.Data.DataViewRowState.CurrentRows)
         'llenar combobox
-        CBFuncion.DataSource = PerformerView
+        CBFuncion.DataSource = FuncionView
         CBFuncion.DisplayMember = "FuncionesTexto"
         CBFuncion.ValueMember = "FuncionesId"
     End Sub

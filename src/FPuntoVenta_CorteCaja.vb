@@ -9,8 +9,8 @@ Public Class FPuntoVenta_CorteCaja
             Me.Text = TituloForma(Me.Name)
 
             ' A "+" in a form-urlencoded body reads as a space, so it is escaped first.
-            Dim Puntos As String = "key=" & Cifrar.Encriptar_AES(Me.LBApiKey.Text, Key).Replace("+", "%2B")
-            Dim bData As Byte() = Encoding.ASCII.GetBytes(Puntos)
+            Dim Parametros As String = "key=" & Cifrar.Encriptar_AES(Me.LBApiKey.Text, Key).Replace("+", "%2B")
+            Dim bData As Byte() = Encoding.ASCII.GetBytes(Parametros)
             Dim Url As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\UrlTaquilla", "UrlWs", Nothing)
             ' A missing UrlWs leaves Url Nothing; Replace then throws into Error 1057.
             Url = Url.Replace("aut&ws=1", "cortesDiarios")

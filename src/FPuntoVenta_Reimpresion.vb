@@ -7,10 +7,10 @@ Public Class FPuntoVenta_Reimpresion
     ''' </summary>
     Private Sub CargarUltimasTransacciones()
         Try
-            Dim Boleto As New CLJSon.Peticion
-            Boleto.key = LApiKey.Text
+            Dim Peticion As New CLJSon.Peticion
+            Peticion.key = LApiKey.Text
             Log.GuardarLog(LBRutaApp.Text, Date.Now, LUsuario.Text, "INFO", Me.Name, "INICIO", "CARGA DE ULTIMAS TRANSACCIONES DEL USUARIO: " & LUsuario.Text)
-            JsonRespuesta = JsonConvert.DeserializeObject(Cifrar.Desencriptar_AES(WSAutenticacion.WebService.getUltimasTransacciones(Cifrar.Encriptar_AES(JsonConvert.SerializeObject(Boleto), Key)), Key))
+            JsonRespuesta = JsonConvert.DeserializeObject(Cifrar.Desencriptar_AES(WSAutenticacion.WebService.getUltimasTransacciones(Cifrar.Encriptar_AES(JsonConvert.SerializeObject(Peticion), Key)), Key))
             ' A codigo of 0 means success. Any other value is reported through mensaje.
             If JsonRespuesta("codigo") = 0 Then
                 setBoletos(JsonRespuesta("respuesta")("boletos"))
@@ -32,12 +32,10 @@ Public Class FPuntoVenta_Reimpresion
     Private Sub BReimprimir_Click(sender As Object, e As EventArgs) Handles BReimprimir.Click
         Try
             If HayBoletosSeleccionados() Then
-                Dim SJson As String = ""
                 Dim Data As New CLJSon.Reimprimir
                 Data.key = LApiKey.Text
                 Data.Boletos = getBoletosReimpresion()
                 Log.GuardarLog(LBRutaApp.Text, Date.Now, LUsuario.Text, "INFO", Me.Name, "INICIO", "SOLICITUD DE BOLETOS A REIMPRIMIR: ")
-                SJson = Cifrar.Encriptar_AES(JsonConvert.SerializeObject(Data), Key)
                 JsonRespuesta = JsonConvert.DeserializeObject(Cifrar.Desencriptar_AES(WSAutenticacion.WebService.reimprimir(Cifrar.Encriptar_AES(JsonConvert.SerializeObject(Data), Key)), Key))
                 If JsonRespuesta("codigo") = 0 Then
                     Dim VentanaImprimir As New FPuntoVenta_ImprimirMSG

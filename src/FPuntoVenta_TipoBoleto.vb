@@ -87,9 +87,9 @@ Public Class FPuntoVenta_TipoBoleto
     End Sub
 
     ''' <summary>
-    ''' Runs on Shown, so the discount list is built before clicks are allowed to close the form.
+    ''' The discount list is built before clicks are allowed to close the form.
     ''' </summary>
-    Private Sub FPuntoVenta_TipoBoleto_Load(sender As Object, e As EventArgs) Handles Me.Shown
+    Private Sub FPuntoVenta_TipoBoleto_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         Try
             ObtenerEventosDesc()
 
@@ -133,8 +133,6 @@ Public Class FPuntoVenta_TipoBoleto
 
     Private Sub ObtenerEventosDesc()
         Try
-            Dim EventosDescuentosId As String = ""
-            Dim FuncionId As String = ""
             Dim DTEDId As New DataTable
             DTEDId.Columns.Add("EventoId")
             DTEDId.Columns.Add("FuncionesId")
