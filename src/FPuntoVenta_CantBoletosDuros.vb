@@ -6,7 +6,7 @@ Public Class FPuntoVenta_CantBoletosDuros
     Dim cnBolDataSet As DataSet
     Dim txtCargando As String
     Dim Cargando As New CLCargando.FCargando
-    Dim dataTable As New DataTable("BoletosDuros")
+    Dim DTBoletosDuros As New DataTable("BoletosDuros")
     Public Sub New(ApikeyParam As String, dataSetparam As DataSet)
 
         ' This call is required by the designer.
@@ -26,8 +26,8 @@ Public Class FPuntoVenta_CantBoletosDuros
         CBEvento.ValueMember = "EventoId"
 
         ' These names must match the grid columns' DataPropertyName values.
-        dataTable.Columns.Add("Descripcion")
-        dataTable.Columns.Add("NBoletos")
+        DTBoletosDuros.Columns.Add("Descripcion")
+        DTBoletosDuros.Columns.Add("NBoletos")
 
     End Sub
 
@@ -67,7 +67,7 @@ Public Class FPuntoVenta_CantBoletosDuros
             Dim CantTotal As Integer = 0
             IniciarCargando("Cargando Datos del Servidor")
             ' The rows are cleared before the call, so a failed request leaves the list empty.
-            dataTable.Rows.Clear()
+            DTBoletosDuros.Rows.Clear()
 
             Dim JsonPeticion As String = Newtonsoft.Json.JsonConvert.SerializeObject(Peticion)
             Dim JsonEncriptado As String = Cifrar.Encriptar_AES(JsonPeticion, Key)
@@ -81,11 +81,11 @@ Public Class FPuntoVenta_CantBoletosDuros
                     ' 8. A non-numeric Cantidad throws and goes to the error handler.
                     CantTotal = CantTotal + CInt(item("Cantidad"))
 
-                    dataTable.Rows.Add(item("Zona"), item("Cantidad"))
+                    DTBoletosDuros.Rows.Add(item("Zona"), item("Cantidad"))
 
                 Next
 
-                DVNBoletos.DataSource = dataTable
+                DVNBoletos.DataSource = DTBoletosDuros
                 lbl_total.Text = CantTotal
             End If
             DetenerCargando()
